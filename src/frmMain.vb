@@ -32,7 +32,7 @@ Public Class frmMain
                     'Check Char
                     Select Case c1
                         Case "b"
-                            KeyCodes += "l" : TWPinyin += "ㄅ"
+                            KeyCodes += "1" : TWPinyin += "ㄅ"
                         Case "p"
                             KeyCodes += "q" : TWPinyin += "ㄆ"
                         Case "m"
