@@ -25,9 +25,11 @@ Public Class frmMain
                 For x = 0 To Strlen - 1
                     'Get Char
                     Dim c1 As Char = txtCNPinyin.Text(x)
-                    ' Lookahead characters used to find the longest matching spelling.
-                    Dim c2 As Char = txtCNPinyin.Text(x + 1)
-                    Dim c3 As Char = txtCNPinyin.Text(x + 2)
+                    ' Lookahead characters used to find the longest matching spelling. They are
+                    ' emptied first, so a failed read past the end keeps no letter from a former pass.
+                    Dim c2 As Char = Nothing, c3 As Char = Nothing
+                    c2 = txtCNPinyin.Text(x + 1)
+                    c3 = txtCNPinyin.Text(x + 2)
 
                     'Check Char
                     Select Case c1
