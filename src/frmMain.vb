@@ -15,7 +15,7 @@ Public Class frmMain
             Dim KeyCodes As String = ""
             Dim TWPinyin As String = ""
             With txtCNPinyin.Text
-                ' Reads at x + 1, x + 2 and x + 3 run past the end when a syllable is near the end
+                ' Reads at x + 1 and x + 2 run past the end when a syllable is near the end
                 ' of the text. This handler makes those failed reads continue with the next
                 ' statement instead of stopping the conversion.
                 On Error Resume Next
@@ -161,8 +161,10 @@ NotFound:
                                         x += 1
                                     End If
                                 Case "o"
-                                    ' "iong" needs a fourth character, so it reads x + 3 directly.
-                                    If c3 = "n" And txtCNPinyin.Text(x + 3) = "g" Then
+                                    ' "iong" needs a fourth character, so it reads x + 3 directly, and
+                                    ' only when the text holds it: a failed read here would resume
+                                    ' into the Then branch.
+                                    If c3 = "n" AndAlso x + 3 < Strlen AndAlso txtCNPinyin.Text(x + 3) = "g" Then
                                         KeyCodes += "m/" : TWPinyin += "ㄩㄥ"
                                         x += 3
                                     Else

@@ -54,5 +54,6 @@ Public Class FrmMainTests
     <Fact>
     Public Sub SyllableAtTheEndWithoutTone()
         Assert.Equal({"ㄆ-ㄥㄢ", "qu/0"}, Convert("pingan"))
+        Assert.Equal({"ㄒ-ㄛㄋ", "vuis"}, Convert("xion"))
     End Sub
 End Class
