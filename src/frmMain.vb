@@ -168,10 +168,10 @@ NotFound:
                                         KeyCodes += "m/" : TWPinyin += "ㄩㄥ"
                                         x += 3
                                     Else
-                                        GoTo NotFoundCase9u
+                                        GoTo NotFoundI
                                     End If
                                 Case Else
-NotFoundCase9u:
+NotFoundI:
                                     KeyCodes += "u" : TWPinyin += "-"
                             End Select
                         ' "u" and "w" give the same ㄨ output.
